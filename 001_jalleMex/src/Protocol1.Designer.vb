@@ -264,6 +264,7 @@ Partial Class Protocol1
         Me.cbPS.TabIndex = 850
         Me.cbPS.Text = "PatternSearch"
         Me.cbPS.UseVisualStyleBackColor = False
+        Me.cbPS.Visible = False
         '
         'cbPrepareVmrA
         '
