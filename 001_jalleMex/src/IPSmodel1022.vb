@@ -521,6 +521,7 @@ Public Class IPSmodel1022
     ''' </summary>
     Public stdtotCai As Double = 79
     Public totalCai As Double
+    Public wholeCai As Double
     Public maxINCX As Double = 34.8 ' updated 20200110
     ''''''''''''''''''''''''''''''''''''' New parameters 4/9/2020
     Dim a1off_NCX As Double = 0.0015

@@ -58,7 +58,7 @@ Public Class LeadPotential
                                     "hw", "hp", "halfSL"}
     Dim namesIxmag() As String = {"IKrmag", "IKurmag", "IKtomag", "IK1mag", "IKsmag", "ICaLmag", "KLmag", "IbNSCmag",
                                    "Ihamag", "INamag", "INaLratio", "Pstmag", "ICaTmag", "INaKmag", "INCXmag",
-                                   "orgExtraVshift", "baseVshift", "orgVshiftCaL", "orgVshiftNa", "SPM"}
+                                   "orgExtraVshift", "baseVerror", "orgVshiftCaL", "orgVshiftNa", "SPM"}
     Dim namesIxsf() As String = {"IKrsf", "IKursf", "IKtosf", "IK1sf", "IKssf", "ICaLsf", "KLsf", "IbNSCsf",
                                   "Ihasf", "INasf", "Istsf", "ICaTsf", "VshiftCaLsf", "VshiftNasf",
                                   "stdNai", "stdtotCai", "crf_NaK", "crf_NCX"}
@@ -176,30 +176,30 @@ Public Class LeadPotential
         If chkINCX.Checked = True Then graphIm.PlotPoint(sweepTime, M.INCX_iz + M.INCX_blk, Color.Red, 2, -1)
         If chkINaK.Checked = True Then graphIm.PlotPoint(sweepTime, M.INaK, Color.Violet, 3, -1)
 
-        If chkINa.Checked = True Then grapheachVL.PlotPoint(sweepTime, M.INa_eleVL, Color.Purple, 2, -1)
-        If chkICaL.Checked = True Then grapheachVL.PlotPoint(sweepTime, M.ICaL_eleVL + M.Ist_eleVL, Color.Black, 2, -1)
+        If chkINa.Checked = True Then grapheachVL.PlotPoint(sweepTime, M.INa1, Color.Purple, 2, -1)
+        If chkICaL.Checked = True Then grapheachVL.PlotPoint(sweepTime, M.ICaL1 + M.Ist1, Color.Black, 2, -1)
         If chkIha.Checked = True Then grapheachVL.PlotPoint(sweepTime, M.DA(11, 6), Color.Orange, 2, -1)
-        If chkIbnsc.Checked = True Then grapheachVL.PlotPoint(sweepTime, M.IbNSC_eleVL, Color.Chocolate, 2, -1)
-        If chkIK1.Checked = True Then grapheachVL.PlotPoint(sweepTime, M.IK1_eleVL, Color.SteelBlue, 2, -1)
-        If chkIKr.Checked = True Then grapheachVL.PlotPoint(sweepTime, M.IKr_eleVL, Color.Blue, 2, -1)
-        If ChkIKur.Checked = True Then grapheachVL.PlotPoint(sweepTime, M.IKur_eleVL, Color.Purple, 2, -1)
-        If chkIKs.Checked = True Then grapheachVL.PlotPoint(sweepTime, M.IKs_eleVL, Color.Chocolate, 2, -1)
-        If chkINCX.Checked = True Then grapheachVL.PlotPoint(sweepTime, M.INCX_eleVL, Color.Red, 2, -1)
-        If chkINaK.Checked = True Then grapheachVL.PlotPoint(sweepTime, M.INaK_eleVL, Color.Violet, 2, -1)
+        If chkIbnsc.Checked = True Then grapheachVL.PlotPoint(sweepTime, M.IbNSC1, Color.Chocolate, 2, -1)
+        If chkIK1.Checked = True Then grapheachVL.PlotPoint(sweepTime, M.IK11, Color.SteelBlue, 2, -1)
+        If chkIKr.Checked = True Then grapheachVL.PlotPoint(sweepTime, M.IKr1, Color.Blue, 2, -1)
+        If ChkIKur.Checked = True Then grapheachVL.PlotPoint(sweepTime, M.IKur1, Color.Purple, 2, -1)
+        If chkIKs.Checked = True Then grapheachVL.PlotPoint(sweepTime, M.IKs1, Color.Chocolate, 2, -1)
+        If chkINCX.Checked = True Then grapheachVL.PlotPoint(sweepTime, M.INCX1, Color.Red, 2, -1)
+        If chkINaK.Checked = True Then grapheachVL.PlotPoint(sweepTime, M.INaK1, Color.Violet, 2, -1)
 
         ' The total VL is drawn thicker in gray over the enabled components.
         grapheachVL.PlotPoint(sweepTime, M.VL, Color.Gray, 4, -1)
 
-        If chkINa.Checked = True Then grapheachdVLdtL.PlotPoint(sweepTime, M.INa_eledVLdt, Color.Purple, 2, -1)
-        If chkICaL.Checked = True Then grapheachdVLdtL.PlotPoint(sweepTime, M.ICaL_eledVLdt + M.Ist_eledVLdt, Color.Black, 2, -1)
-        If chkIha.Checked = True Then grapheachdVLdtL.PlotPoint(sweepTime, M.Iha_eledVLdt, Color.Orange, 2, -1)
-        If chkIbnsc.Checked = True Then grapheachdVLdtL.PlotPoint(sweepTime, M.IbNSC_eledVLdt, Color.Chocolate, 2, -1)
-        If chkIK1.Checked = True Then grapheachdVLdtL.PlotPoint(sweepTime, M.IK1_eledVLdt, Color.SteelBlue, 2, -1)
-        If chkIKr.Checked = True Then grapheachdVLdtL.PlotPoint(sweepTime, M.IKr_eledVLdt, Color.Blue, 2, -1)
-        If ChkIKur.Checked = True Then grapheachdVLdtL.PlotPoint(sweepTime, M.IKur_eledVLdt, Color.Purple, 2, -1)
-        If chkIKs.Checked = True Then grapheachdVLdtL.PlotPoint(sweepTime, M.IKs_eledVLdt, Color.Chocolate, 2, -1)
-        If chkINCX.Checked = True Then grapheachdVLdtL.PlotPoint(sweepTime, M.INCX_eledVLdt, Color.Red, 2, -1)
-        If chkINaK.Checked = True Then grapheachdVLdtL.PlotPoint(sweepTime, M.INaK_eledVLdt, Color.Violet, 2, -1)
+        If chkINa.Checked = True Then grapheachdVLdtL.PlotPoint(sweepTime, M.DA(12, 2), Color.Purple, 2, -1)
+        If chkICaL.Checked = True Then grapheachdVLdtL.PlotPoint(sweepTime, M.DA(12, 17) + M.DA(12, 4), Color.Black, 2, -1)
+        If chkIha.Checked = True Then grapheachdVLdtL.PlotPoint(sweepTime, M.DA(12, 6), Color.Orange, 2, -1)
+        If chkIbnsc.Checked = True Then grapheachdVLdtL.PlotPoint(sweepTime, M.DA(12, 31), Color.Chocolate, 2, -1)
+        If chkIK1.Checked = True Then grapheachdVLdtL.PlotPoint(sweepTime, M.DA(12, 20), Color.SteelBlue, 2, -1)
+        If chkIKr.Checked = True Then grapheachdVLdtL.PlotPoint(sweepTime, M.DA(12, 21), Color.Blue, 2, -1)
+        If ChkIKur.Checked = True Then grapheachdVLdtL.PlotPoint(sweepTime, M.DA(12, 40), Color.Purple, 2, -1)
+        If chkIKs.Checked = True Then grapheachdVLdtL.PlotPoint(sweepTime, M.DA(12, 25), Color.Chocolate, 2, -1)
+        If chkINCX.Checked = True Then grapheachdVLdtL.PlotPoint(sweepTime, M.DA(12, 38), Color.Red, 2, -1)
+        If chkINaK.Checked = True Then grapheachdVLdtL.PlotPoint(sweepTime, M.DA(12, 39), Color.Violet, 2, -1)
 
         grapheachdVLdtL.PlotPoint(sweepTime, M.dVLdt, Color.Gray, 4, -1)
 

@@ -53,7 +53,7 @@ Partial Public Class Protocol1
         "E1NCX_iz", "I1NCX_iz", "I2NCX_iz", "E1NCX_blk", "I1NCX_blk", "I2NCX_blk",
         "P1_6_NaK", "P7_NaK", "P8_13_NaK",
         "TSCa3", "TSCa3W", "TSCa3S", "TSS", "TSW", "hw", "hp", "halfSL",
-        "SPM", "ExtraVshift", "IKrmag", "IK1mag", "ICaLmag", "KLmag", "orgVshiftCaL",
+        "SPM", "ExtraVerror", "IKrmag", "IK1mag", "ICaLmag", "KLmag", "orgVshiftCaL",
         "IbNSCmag", "Ihamag", "IKsmag",
         "IKtomag", "IKurmag", "INamag", "orgVshiftNa", "ICaTmag", "Pstmag", "INaKmag", "INCXmag",
         "crf_NaK", "crf_NCX"}
@@ -79,7 +79,7 @@ Partial Public Class Protocol1
     Dim namesIxmag() As String = {"IKrmag", "IKurmag", "IKtomag", "IK1mag", "IKsmag",
          "ICaLmag", "KLmag", "IbNSCmag", "Ihamag",
          "INamag", "INaLratio", "Pstmag", "ICaTmag", "INaKmag", "INCXmag",
-         "orgExtraVshift", "baseVshift",
+         "orgExtraVshift", "baseVerror",
          "orgVshiftCaL", "orgVshiftNa", "SPM"}
     Dim CsvFileNameIxsf As String = "csvIxsf.csv"
     Dim namesIxsf() As String = {"IKrsf", "IKursf", "IKtosf", "IK1sf", "IKssf", "ICaLsf", "KLsf",
@@ -88,8 +88,8 @@ Partial Public Class Protocol1
         "VshiftCaLsf", "VshiftNasf", "stdNai", "stdtotCai", "crf_NaK", "crf_NCX"}
 
     Dim CsvFileNameBPSQS As String = "csvBPSQS.csv"
-    Dim namesBPSQS() As String = {"PScycle", "LogMIN", "BP1", "BP2", "BP3", "BP4", "BP5", "BP6", "crf_NaK",
-        "Nai", "crf_NCX", "wholeCai", "Eval", "CR2"}
+    Dim namesBPSQS() As String = {"PScycle", "LogSQS", "BP1", "BP2", "BP3", "BP4", "BP5", "BP6", "crf_NaK",
+        "Nai", "crf_NCX", "wholeCai", "Eval", "CountR2"}
 
     '#### VARIABLES FOR VM data from EXCEL ###
     Dim dt As Double = 0.1
@@ -322,13 +322,13 @@ Partial Public Class Protocol1
 
         ' This must be set before PrepareExpVmSmooth, which adds baseVshift to every smoothed
         ' sample.
-        baseVshift = txtBaseVshift.Text : iPS.baseVshift = baseVshift
+        baseVshift = txtBaseVshift.Text : iPS.baseVerror = baseVshift
 
         PrepareExpVmSmooth()
         orgExtraVshift = txtorgExtraVshift.Text
         ' extraVshift is added to the already smoothed trace. Each target sample is therefore the
         ' mean plus baseVshift plus extraVshift.
-        extraVshift = orgExtraVshift * extraVshiftsf : iPS.ExtraVshift = extraVshift
+        extraVshift = orgExtraVshift * extraVshiftsf : iPS.ExtraVerror = extraVshift
 
         PreparetmpTargetVm(expVmSmooth, extraVshift)
         My.Application.DoEvents()

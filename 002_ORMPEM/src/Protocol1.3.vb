@@ -176,7 +176,7 @@ Partial Public Class Protocol1
 
         orgExtraVshift = txtorgExtraVshift.Text
         iPS.orgExtraVshift = orgExtraVshift
-        iPS.baseVshift = txtBaseVshift.Text
+        iPS.baseVerror = txtBaseVshift.Text
         iPS.IKrmag = txtIKrmag.Text
         iPS.IKurmag = txtIKurmag.Text
         iPS.ICaLmag = txtICaLmag.Text
@@ -501,9 +501,9 @@ Partial Public Class Protocol1
     End Sub
 
     Private Sub printIxmag()
-        baseVshift = iPS.baseVshift
+        baseVshift = iPS.baseVerror
         extraVshift = iPS.orgExtraVshift
-        txtBaseVshift.Text = Format(iPS.baseVshift, "#0.######")
+        txtBaseVshift.Text = Format(iPS.baseVerror, "#0.######")
         txtorgExtraVshift.Text = Format(iPS.orgExtraVshift, "#0.######")
         txtIKrmag.Text = Format(iPS.IKrmag, "#0.######")
         txtIKurmag.Text = Format(iPS.IKurmag, "#0.######")

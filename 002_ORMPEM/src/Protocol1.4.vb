@@ -51,7 +51,7 @@ Partial Public Class Protocol1
             Next
             MSE = 1000
             LogSQS = 3
-            iPS.LogMIN = LogSQS
+            iPS.LogSQS = LogSQS
             Eval = 0 : oldEval = 0
             oldvalueY = 3
             GminimumMIN = 1000    ' initial value; will be altered for different pattern search
@@ -76,7 +76,7 @@ Partial Public Class Protocol1
                 End If
             Next
             iPS.Eval = Eval
-            iPS.CR2 = CountR2
+            iPS.CountR2 = CountR2
             PlotExit_MSEvsBPx()
             WriteCSV(CsvFileNameBPSQS, N_BPSQS, iPS, 1, namesBPSQS, True)
             My.Application.DoEvents()
@@ -567,7 +567,7 @@ goto2:
         ' If MIN is not positive, valueY keeps its previous value.
         if MIN>0 then
         valueY = Log10(MIN)
-            iPS.LogMIN = valueY
+            iPS.LogSQS = valueY
         end if
         
         IndexY = valueY

@@ -11,7 +11,7 @@ Partial Public Class Protocol1
             valueY = Math.Log10(MIN)
             ' iPS receives the values before the plot filter below, so it holds the latest step
             ' even when no point is drawn.
-            iPS.LogMIN = valueY
+            iPS.LogSQS = valueY
             iPS.BP1 = BP(1)
             iPS.BP2 = BP(2)
             iPS.BP3 = BP(3)
@@ -55,9 +55,9 @@ Partial Public Class Protocol1
     ''' </summary>
     Private Sub PlotExit_MSEvsBPx()
 
-        iPS.LogMIN = Math.Log10(MIN)
+        iPS.LogSQS = Math.Log10(MIN)
 
-        valueY = iPS.LogMIN
+        valueY = iPS.LogSQS
         ' Log10 gives exactly 0 only when MIN is 1, and only that case takes the white branch and
         ' skips the sums. MIN = 0 gives -Infinity and a negative MIN gives NaN. Both pass this
         ' test, so they are plotted and added to the sums, and NaN makes every later mean NaN.

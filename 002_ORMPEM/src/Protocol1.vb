@@ -29,13 +29,7 @@ Partial Public Class Protocol1
     Public sweepTime As Double
     Public numSweep As Double
     Dim TtoPlot As Double
-    ''' <summary>
-    ''' An array index given as Long is narrowed to Integer. A value above Int32.MaxValue throws
-    ''' OverflowException instead of wrapping.
-    ''' </summary>
-    Dim ReconstK As Long
     Public recDuration As Double
-    Dim NcrossEventR As Long
 
     Public targetPoints, Lcycle_exp, Lcycle_sim As Long
 
@@ -48,11 +42,6 @@ Partial Public Class Protocol1
     Public NdataPoints As Long
     Public Points_PS As Long
     Public tgPoints As Long
-    ''' <summary>
-    ''' The line continuation keeps this one declaration, so every array on both lines is Double.
-    ''' </summary>
-    Public simVm(), simIKr(), simICaL(), simINa(), simIK1(), simIbNSC(), simIha(), simIst(), simIKur(), simIKto(),
-    simIKs(), simINaK(), simINCX() As Double
     Public extraVshift As Double
     Public crossEventF, crossEventR As Integer
     ''' <summary>
@@ -68,16 +57,8 @@ Partial Public Class Protocol1
     Public maxRepeat As Double
     Dim pre, post As Double
     Public VmOnset As Double
-    Public MDP As Double
 
-    ''' <summary>
-    ''' All seven names are Double, PAT included, because of the shared As clause.
-    ''' </summary>
-    Dim Eval As Double
-    Dim falseEval As Double
-    Dim crtEval As Double
     Dim crtLogMINdepth As Double
-    Dim EvalMax As Double
     Dim PAT As Double
     Dim Difference As Double
     Dim MSE As Double
@@ -99,8 +80,6 @@ Partial Public Class Protocol1
     Dim oldIstsf, oldICaTsf As Double
 
     Public VmF, VmA, VmB As Double
-    Dim widthQ As Double
-    Dim referenceQ As Double
     Dim NINa As Double
 
     Dim weightEVm As Double
