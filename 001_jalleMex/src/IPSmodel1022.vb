@@ -1339,6 +1339,7 @@ Public Class IPSmodel1022
             DA(3, K) = DA(2, K)
             DA(5, K) = DA(4, K)
         Next
+        calculateSegments()
 
         oldVL = VL
         sumGx = 0
@@ -1558,6 +1559,43 @@ Public Class IPSmodel1022
         c41 = DA(2, 41) * DA(4, 41)
         c42 = DA(2, 42) * DA(4, 42)
         csall = V_total_SC
+    End Sub
+
+    ''' <summary>
+    ''' Writes the conductance DA(2, k) and potential DA(4, k) of the 42 segments, one for each part of
+    ''' Itot_cell, so that DA(2, k) * (Vm - DA(4, k)) is that part's current. A part carried through a
+    ''' GHK factor takes that factor's Erev, a conductance times (Vm - EK) takes EK, and the exchanger
+    ''' and the pump take their slope over dV with their states held. Vm is left as it was.
+    ''' </summary>
+    Sub calculateSegments()
+        Dim current() As Double = {0, INaT_Na_cyt, INaT_K_cyt, INaL_Na_cyt, INaL_K_cyt, Ist_Na, Ist_K, Iha_Na, Iha_K, ICaT,
+            ICaLCa_LR_jnc, ICaLCa_L0_jnc, ICaLNa_jnc, ICaLK_jnc, ICaLCa_iz, ICaLNa_iz, ICaLK_iz, ICaLCa_blk, ICaLNa_blk, ICaLK_blk,
+            IbCa_iz, IbCa_blk, IK1, IKr, IKs_K_iz, IKs_Na_iz, IKs_K_blk, IKs_Na_blk, IKACh, IKpl, IKto_K_cyt, IKto_Na_cyt,
+            IbNSC_Na, IbNSC_K, ILCCa_Na_iz, ILCCa_K_iz, ILCCa_Na_blk, ILCCa_K_blk, IKATP, INCX_iz, INCX_blk, INaK, IKur}
+        Dim E() As Double = {0, ErevNa, ErevK, ErevNa, ErevK, ErevNa, ErevK, ErevNa, ErevK, ErevCa_blk,
+            ErevCa_LR, ErevCa_L0, ErevNa, ErevK, ErevCa_iz, ErevNa, ErevK, ErevCa_blk, ErevNa, ErevK,
+            ErevCa_iz, ErevCa_blk, EK, EK, ErevK, ErevNa, ErevK, ErevNa, EK, ErevK, ErevK, ErevNa,
+            ErevNa, ErevK, ErevNa, ErevK, ErevNa, ErevK, EK, 0, 0, 0, EK}
+        ' Currents of segments 39-41 at Vm + dV (index 1) and at Vm (index 0).
+        Dim v As Double = Vm
+        Dim iz(1), blk(1), NaK(1), x, y, z, d1, d2, d3 As Double
+        For n As Integer = 1 To 0 Step -1
+            Vm = v + n * dV
+            calculateNCX(FrcNCX_iz, Nai, Cafree_iz, iz(n), x, y, E1NCX_iz, I1NCX_iz, I2NCX_iz, d1, d2, d3)
+            calculateNCX(FrcNCX_blk, Nai, Cafree_blk, blk(n), x, y, E1NCX_blk, I1NCX_blk, I2NCX_blk, d1, d2, d3)
+            calculateNaKSimple(Vm, Nai, Ki, MgATP_cyt, MgADP_cyt, NaK(n), x, y, z, P1_6_NaK, P7_NaK, P8_13_NaK, d1, d2, d3)
+        Next
+        Vm = v
+        Dim slope() As Double = {0, (iz(1) - iz(0)) / dV, (blk(1) - blk(0)) / dV, (NaK(1) - NaK(0)) / dV}
+        For K As Integer = 1 To numX
+            If K >= 39 And K <= 41 Then
+                DA(2, K) = slope(K - 38)
+                DA(4, K) = Vm - current(K) / DA(2, K)
+            Else
+                DA(4, K) = E(K)
+                DA(2, K) = current(K) / (Vm - E(K))
+            End If
+        Next
     End Sub
 
     ''' <summary>

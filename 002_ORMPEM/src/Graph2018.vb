@@ -10,6 +10,7 @@ Public Class Graph2018
     Private GOriginX, GOriginY, GWidthX, GWidthY As Integer
     Private UnitX, UnitY As Double
     Private PBorigin As PictureBox
+    Private canvas As Bitmap
     Private flushTimer As New Timer
     Private frameRate As Double = 30 ' in frames per second  
     ' Instantiate with timer to self update constantly at 30 frames/second
@@ -35,7 +36,10 @@ Public Class Graph2018
 
         ' The bitmap matches the client size, so a zero-sized box makes the Bitmap constructor
         ' throw.
-        PBorigin.Image = New Bitmap(PBorigin.ClientRectangle.Width, PBorigin.ClientRectangle.Height)
+        ' The bitmap g draws on is kept here: a second graph on the same box replaces the box's Image,
+        ' and a bitmap held only by g would then be collected while still drawn on.
+        canvas = New Bitmap(PBorigin.ClientRectangle.Width, PBorigin.ClientRectangle.Height)
+        PBorigin.Image = canvas
 
         ' 1000 / 30 is 33.33, so the Integer interval becomes 33 ms.
         flushTimer.Interval = 1000 / frameRate

@@ -17,7 +17,11 @@ Namespace My
         
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.ORMPEM.Protocol1
+            If Me.CommandLineArgs.Contains("LeadPotential") Then
+                Me.MainForm = Global.ORMPEM.LeadPotential
+            Else
+                Me.MainForm = Global.ORMPEM.Protocol1
+            End If
         End Sub
     End Class
 End Namespace
