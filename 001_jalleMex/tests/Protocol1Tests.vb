@@ -1,4 +1,3 @@
-Imports System.Drawing
 Imports jalleMex
 
 Public Class Protocol1Tests
@@ -8,17 +7,6 @@ Public Class Protocol1Tests
         form.Show()
         form.txtMaxRepeat.Text = "1"
         Return form
-    End Function
-
-    Private Shared Function Dark(pb As Windows.Forms.PictureBox) As Integer
-        Dim bmp = CType(pb.Image, Bitmap)
-        Dim n = 0
-        For x = 0 To bmp.Width - 1 Step 2
-            For y = 0 To bmp.Height - 1 Step 2
-                If bmp.GetPixel(x, y).GetBrightness() < 0.3 Then n += 1
-            Next
-        Next
-        Return n
     End Function
 
     <Fact>

@@ -15,3 +15,19 @@ Module WorkFolder
         Return dir
     End Function
 End Module
+
+Module Picture
+    ''' <summary>
+    ''' Counts the dark pixels (curves and axis labels, not the cyan grid) on every second row and column.
+    ''' </summary>
+    Function Dark(pb As Windows.Forms.PictureBox) As Integer
+        Dim bmp = CType(pb.Image, Drawing.Bitmap)
+        Dim n = 0
+        For x = 0 To bmp.Width - 1 Step 2
+            For y = 0 To bmp.Height - 1 Step 2
+                If bmp.GetPixel(x, y).GetBrightness() < 0.45 Then n += 1
+            Next
+        Next
+        Return n
+    End Function
+End Module

@@ -1,18 +1,6 @@
-Imports System.Drawing
 Imports ORMPEM
 
 Public Class LeadPotentialTests
-    Private Shared Function Dark(pb As Windows.Forms.PictureBox) As Integer
-        Dim bmp = CType(pb.Image, Bitmap)
-        Dim n = 0
-        For x = 0 To bmp.Width - 1 Step 2
-            For y = 0 To bmp.Height - 1 Step 2
-                If bmp.GetPixel(x, y).GetBrightness() < 0.6 Then n += 1
-            Next
-        Next
-        Return n
-    End Function
-
     <Fact>
     Public Sub StartRunsASweepOfWaveformCWithAFiniteLeadPotentialAndEraseRedraws()
         WorkFolder.Enter()
