@@ -1596,7 +1596,7 @@ Partial Class Protocol1
         'txtIKsmag
         '
         Me.txtIKsmag.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtIKsmag.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(5, Byte), Integer))
+        Me.txtIKsmag.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(5, Byte), Integer))
         Me.txtIKsmag.Location = New System.Drawing.Point(65, 303)
         Me.txtIKsmag.Name = "txtIKsmag"
         Me.txtIKsmag.Size = New System.Drawing.Size(66, 23)
