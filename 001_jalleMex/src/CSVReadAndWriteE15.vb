@@ -225,12 +225,12 @@ Public Class CSVReadAndWriteE15
                         Dim name As String = field.Name
 
                         If names Is Nothing OrElse names.Contains(name) Then
-                            If field.FieldType Is GetType(String) OrElse field.FieldType Is GetType(Boolean) Then
-                                writer.Write("""" & field.GetValue(dataArray(i)) & """,")
+                            ' Text is quoted with its quotes doubled, so a"b becomes "a""b".
+                            If field.FieldType Is GetType(String) OrElse field.FieldType Is GetType(Boolean) OrElse field.FieldType Is GetType(Date) OrElse field.FieldType Is GetType(Char) Then
+                                writer.Write("""" & Replace(CStr(field.GetValue(dataArray(i))), """", """""") & """,")
                             ElseIf field.FieldType.IsValueType Then
-                                ' Value types other than Boolean go through Double in E15 form
-                                ' with the current culture, so 1.5 becomes
-                                ' "1.500000000000000E+000".
+                                ' Other value types go through Double in E15 form with the
+                                ' current culture, so 1.5 becomes "1.500000000000000E+000".
                                 writer.Write("""" & (CDbl(field.GetValue(dataArray(i)))).ToString(FORMAT) & """,")
                             End If
                         End If
@@ -243,8 +243,8 @@ Public Class CSVReadAndWriteE15
                     Dim name As String = field.Name
 
                     If names Is Nothing OrElse names.Contains(name) Then
-                        If field.FieldType Is GetType(String) OrElse field.FieldType Is GetType(Boolean) Then
-                            writer.Write("""" & field.GetValue(data) & """,")
+                        If field.FieldType Is GetType(String) OrElse field.FieldType Is GetType(Boolean) OrElse field.FieldType Is GetType(Date) OrElse field.FieldType Is GetType(Char) Then
+                            writer.Write("""" & Replace(CStr(field.GetValue(data)), """", """""") & """,")
                         ElseIf field.FieldType.IsValueType Then
                             writer.Write("""" & (CDbl(field.GetValue(data))).ToString(FORMAT) & """,")
                         End If
@@ -408,13 +408,13 @@ Public Class CSVReadAndWriteE15
             Dim value As Double = Double.Parse(valueString)
             field.SetValue(obj, value)
         ElseIf field.FieldType Is GetType(Integer) Then
-            Dim value As Integer = Integer.Parse(valueString)
+            Dim value As Integer = Integer.Parse(valueString, Globalization.NumberStyles.Float)
             field.SetValue(obj, value)
         ElseIf field.FieldType Is GetType(Decimal) Then
-            Dim value As Decimal = Decimal.Parse(valueString)
+            Dim value As Decimal = Decimal.Parse(valueString, Globalization.NumberStyles.Float)
             field.SetValue(obj, value)
         ElseIf field.FieldType Is GetType(Long) Then
-            Dim value As Long = Long.Parse(valueString)
+            Dim value As Long = Long.Parse(valueString, Globalization.NumberStyles.Float)
             field.SetValue(obj, value)
         ElseIf field.FieldType Is GetType(Boolean) Then
             Dim value As Boolean = Boolean.Parse(valueString)

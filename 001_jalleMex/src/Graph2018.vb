@@ -103,6 +103,7 @@ Public Class Graph2018
         x1 = GOriginX
         y1 = GOriginY + UnitY * (maxY - minY)
         g.DrawString(gTitle, myFont, myBrush, x1, y1 - CInt(FontSize * 0.5))
+        myPen.Dispose() : myPenOrigin.Dispose() : myFont.Dispose() : myBrush.Dispose()
         '
         flushTimer.Enabled = True
     End Sub
@@ -120,8 +121,9 @@ Public Class Graph2018
         End Try
     End Sub
     Sub PlotLine(valueXL As Double, valueYL As Double, valueXR As Double, valueYR As Double, color As Color, width As Integer)
-        Dim myPen As New Pen(color, width)
-        PlotLine(valueXL, valueYL, valueXR, valueYR, myPen)
+        Using myPen As New Pen(color, width)
+            PlotLine(valueXL, valueYL, valueXR, valueYR, myPen)
+        End Using
     End Sub
     Sub PlotPoint(valueX As Double, valueY As Double, color As Pen, Optional width As Integer = -1)
         Try
@@ -132,9 +134,13 @@ Public Class Graph2018
             ' Zero or negative width fills the dot; a positive width draws only its outline with
             ' that stroke.
             If width <= 0 Then
-                g.FillEllipse(New SolidBrush(color.Color), x1, y1, color.Width, color.Width)
+                Using myBrush As New SolidBrush(color.Color)
+                    g.FillEllipse(myBrush, x1, y1, color.Width, color.Width)
+                End Using
             Else
-                g.DrawEllipse(New Pen(color.Color, width), x1, y1, color.Width, color.Width)
+                Using myPen As New Pen(color.Color, width)
+                    g.DrawEllipse(myPen, x1, y1, color.Width, color.Width)
+                End Using
             End If
             flushTimer.Enabled = True
         Catch ex As Exception
@@ -142,8 +148,9 @@ Public Class Graph2018
         End Try
     End Sub
     Sub PlotPoint(valueX As Double, valueY As Double, color As Color, pointWidth As Integer, Optional width As Integer = -1)
-        Dim myPen As New Pen(color, pointWidth)
-        PlotPoint(valueX, valueY, myPen, width)
+        Using myPen As New Pen(color, pointWidth)
+            PlotPoint(valueX, valueY, myPen, width)
+        End Using
     End Sub
     Sub PlotFillPoint(valueX As Double, valueY As Double, color As SolidBrush, width As Integer)
         Try
@@ -164,8 +171,9 @@ Public Class Graph2018
         End Try
     End Sub
     Sub PlotFillPoint(valueX As Double, valueY As Double, color As Color, width As Integer)
-        Dim myPen As New SolidBrush(color)
-        PlotFillPoint(valueX, valueY, myPen, width)
+        Using myPen As New SolidBrush(color)
+            PlotFillPoint(valueX, valueY, myPen, width)
+        End Using
     End Sub
     Sub PlotRectangle(color As Pen, valueX As Double, valueY As Double, width As Double, height As Double)
         Try
@@ -184,8 +192,9 @@ Public Class Graph2018
         End Try
     End Sub
     Sub PlotRectangle(color As Color, penWidth As Integer, valueX As Double, valueY As Double, width As Double, height As Double)
-        Dim myPen As New Pen(color, penWidth)
-        PlotRectangle(myPen, valueX, valueY, width, height)
+        Using myPen As New Pen(color, penWidth)
+            PlotRectangle(myPen, valueX, valueY, width, height)
+        End Using
     End Sub
     Sub Clear()
         g.Clear(Color.White)
@@ -202,25 +211,27 @@ Public Class Graph2018
         flushTimer.Enabled = True
     End Sub
     Sub LogPlotPoint(valueX As Double, valueY As Double, minimumValue As Double, color As Color, width As Integer)
-        Dim myPen As New Pen(color, width)
-        LogPlotPoint(valueX, valueY, minimumValue, myPen)
+        Using myPen As New Pen(color, width)
+            LogPlotPoint(valueX, valueY, minimumValue, myPen)
+        End Using
     End Sub
 
     Sub PlotVerticalLine(valueX As Double, minY1 As Double, maxY1 As Double, color As Pen)
         Dim x1, y1 As Integer
         x1 = GOriginX + UnitX * (valueX - minX)
-        ' Spans the full plot height from maxY down to minY, with a 3-pixel circle at the top.
-        y1 = GOriginY + UnitY * (maxY - minY)
+        ' Spans maxY1 down to minY1, with a 3-pixel circle at the top.
+        y1 = GOriginY + UnitY * (maxY1 - minY)
         Dim x2, y2 As Integer
         x2 = GOriginX + UnitX * (valueX - minX)
-        y2 = GOriginY + UnitY * (minY - minY)
+        y2 = GOriginY + UnitY * (minY1 - minY)
         g.DrawLine(color, x1, y1, x2, y2)
         g.DrawEllipse(color, x1, y1, 3, 3)
         flushTimer.Enabled = True
     End Sub
     Sub PlotVerticalLine(valueX As Double, minY1 As Double, maxY1 As Double, color As Color, width As Integer)
-        Dim myPen As New Pen(color, width)
-        PlotVerticalLine(valueX, minY1, maxY1, myPen)
+        Using myPen As New Pen(color, width)
+            PlotVerticalLine(valueX, minY1, maxY1, myPen)
+        End Using
     End Sub
     Function CreatePensArray(colorArray() As Color, width As Integer) As Pen()
         Dim ColoursPens(colorArray.Length - 1) As Pen
@@ -241,7 +252,8 @@ Public Class Graph2018
         PlotArea(valueX, currentsArray, pensArray, False, 0)
     End Sub
     Sub PlotArea(valueX As Double, currentsArray() As Double, pensArray() As Pen, total As Boolean)
-        PlotArea(valueX, currentsArray, pensArray, True, total)
+        ' Percent of the summed magnitudes: the flag is not a total, True would count as -1.
+        PlotArea(valueX, currentsArray, pensArray, True, 0)
     End Sub
     Sub PlotArea(valueX As Double, currentsArray() As Double, pensArray() As Pen, percent As Boolean, total As Double)
 

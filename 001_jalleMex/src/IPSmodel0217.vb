@@ -1998,8 +1998,8 @@ Public Class IPSmodel0217
     Public Sub NernstGHK()
         '  {unit of voltages are in volt} 'unit of current is pA/pF
         GHKNernst(ECa_jnc, ErevCa_jnc, GHKCa_jnc, dGHKCa_jnc, Cafree_jnc, Cao, 2.0)
-        GHKNernst(ECa_jnc, ErevCa_LR, GHKCa_LR, dGHKCa_LR, Cafree_iz, Cao, 2.0)
-        GHKNernst(ECa_jnc, ErevCa_L0, GHKCa_L0, dGHKCa_L0, Cafree_iz, Cao, 2.0)
+        GHKNernst(ECa_jnc, ErevCa_LR, GHKCa_LR, dGHKCa_LR, Ca_ndLR, Cao, 2.0)
+        GHKNernst(ECa_jnc, ErevCa_L0, GHKCa_L0, dGHKCa_L0, Ca_ndL0, Cao, 2.0)
         GHKNernst(ECa_iz, ErevCa_iz, GHKCa_iz, dGHKCa_iz, Cafree_iz, Cao, 2.0)
         GHKNernst(ECa_blk, ErevCa_blk, GHKCa_blk, dGHKCa_blk, Cafree_blk, Cao, 2.0)
         GHKNernst(ENa, ErevNa, GHKNa, dGHKNa, Nai, Nao, 1.0)
@@ -3102,7 +3102,7 @@ Public Class IPSmodel0217
         Fbw = nCaBS * Aw * (TSCa3W + TSW) * thw
         Fbp = nCaBS * Ap * (TSCa3S + TSS) * thp
         Fb = Fbw + Fbp
-        Fp = Le * (hsl - L0) + Ke * (hsl - -L0) ^ 5.0
+        Fp = Le * (hsl - L0) + Ke * (hsl - L0) ^ 5.0
     End Sub
 
     ''' <summary>

@@ -1809,8 +1809,8 @@ Public Class IPSmodel1022
         'calculate jnc
         GHKNernst(ECa_jnc, ErevCa_jnc, GHKCa_jnc, dGHKCa_jnc, Cafree_jnc, Cao, 2)
         'the combined conductance for the dyadic space
-        GHKNernst(ECa_jnc, ErevCa_LR, GHKCa_LR, dGHKCa_LR, Cafree_iz, Cao, 2)
-        GHKNernst(ECa_jnc, ErevCa_L0, GHKCa_L0, dGHKCa_L0, Cafree_iz, Cao, 2)
+        GHKNernst(ECa_jnc, ErevCa_LR, GHKCa_LR, dGHKCa_LR, Ca_ndLR, Cao, 2)
+        GHKNernst(ECa_jnc, ErevCa_L0, GHKCa_L0, dGHKCa_L0, Ca_ndL0, Cao, 2)
         'calculate iz
         GHKNernst(ECa_iz, ErevCa_iz, GHKCa_iz, dGHKCa_iz, Cafree_iz, Cao, 2)
         'calculate blk
@@ -2761,7 +2761,7 @@ Public Class IPSmodel1022
         Fbp = nCaBS * Ap * (TSCa3S + TSS) * thp
         Fb = Fbw + Fbp
 
-        Fp = Le * (hsl - L0) + Ke * (hsl - -L0) ^ 5
+        Fp = Le * (hsl - L0) + Ke * (hsl - L0) ^ 5
 
     End Sub
 

@@ -40,7 +40,7 @@ Partial Public Class Protocol1
                 Exit Do
             End If
             adr = adr + 1
-        Loop While adr > Ntot
+        Loop While adr < Ntot
 
         My.Application.DoEvents()
         crossEventF = 0
@@ -92,15 +92,16 @@ Partial Public Class Protocol1
         I = 0
         ' The cycle is written four times end to end into targetVm. So 4 * Lcycle_exp must fit in
         ' 100001 elements, which allows a cycle of at most 25000 samples (2500 ms). targetPoints
-        ' is the last filled index, 4 * Lcycle_exp - 1.
-        Do
+        ' is the last filled index, 4 * Lcycle_exp - 1. With fewer than three downward crossings
+        ' Lcycle_exp is 0 or below and nothing is copied.
+        Do While I < Lcycle_exp
             targetVm(I) = tmpVmRecord(I + AdrF(2))
             targetVm(I + Lcycle_exp) = tmpVmRecord(I + AdrF(2))
             targetVm(I + Lcycle_exp + Lcycle_exp) = tmpVmRecord(I + AdrF(2))
             targetVm(I + Lcycle_exp + Lcycle_exp + Lcycle_exp) = tmpVmRecord(I + AdrF(2))
             tgPoints = tgPoints + 4
             I = I + 1
-        Loop While I < Lcycle_exp
+        Loop
         targetPoints = tgPoints - 1
 
     End Sub

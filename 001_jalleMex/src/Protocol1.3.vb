@@ -422,8 +422,9 @@ AnotherLoop1:
         iPS.IbNSCsf = NP(3)
         RNaKNCX = True
         GetSimVm(RNaKNCX, maxRepeat)
-        ' Outside the open range referenceQ to referenceVm, CalculateSQS is skipped and SQS is not
-        ' assigned here. Eval still counts the run, so EvalMax bounds every simulation.
+        ' Outside the open range referenceQ to referenceVm, CalculateSQS is skipped and SQS is set
+        ' to the largest Double, so EXPLORE never takes the point over a scored one. Eval still
+        ' counts the run, so EvalMax bounds every simulation.
         If VmF < referenceVm And VmF > referenceQ Then
             CalculateSQS()
             If SQS > 0 Then
@@ -437,6 +438,8 @@ AnotherLoop1:
 
             End If
             oldSQS = SQS
+        Else
+            SQS = Double.MaxValue
         End If
         PrintScf()
         Eval += 1
@@ -491,7 +494,7 @@ AnotherLoop1:
         NIKtomag.Text = Format(iPS.IKtomag, "#0.######")
         NIKurmag.Text = Format(iPS.IKurmag, "#0.######")
         NINamag.Text = Format(iPS.INamag, "#0.######")
-        NVshiftNa.Text = Format(iPS.orgVshiftNa, "#0.######")
+        NVshiftNa.Text = Format(iPS.VshiftNa, "#0.######")
         NIstmag.Text = Format(iPS.Pstmag, "#0.######")
 
         txtIKrmag.Text = Format(iPS.IKrmag, "#0.######")

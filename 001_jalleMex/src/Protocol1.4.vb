@@ -75,15 +75,16 @@ Partial Public Class Protocol1
                 graphICaLsfSQS.PlotPoint(BP(2), valueY, Drawing.Color.Gray, 2, 2)
                 graphIbNSCsfSQS.PlotPoint(BP(3), valueY, Drawing.Color.Gray, 2, 2)
                 countPlot = countPlot + 1
-                If countPlot >= 1 Then
+                ' The first plotted point has no earlier point to join.
+                If countPlot > 1 Then
                     graphIKrsfSQS.PlotLine(oldBP(1), oldvalueY, BP(1), valueY, Drawing.Color.Gray, 1)
                     graphICaLsfSQS.PlotLine(oldBP(2), oldvalueY, BP(2), valueY, Drawing.Color.Gray, 1)
                     graphIbNSCsfSQS.PlotLine(oldBP(3), oldvalueY, BP(3), valueY, Drawing.Color.Gray, 1)
-
-                    ' The previous point moves only when a point is actually plotted. Lines
-                    ' therefore join plotted points and pass over any step filtered out above.
-                    oldBP(1) = BP(1) : oldBP(2) = BP(2) : oldBP(3) = BP(3) : oldvalueY = valueY
                 End If
+
+                ' The previous point moves only when a point is actually plotted. Lines
+                ' therefore join plotted points and pass over any step filtered out above.
+                oldBP(1) = BP(1) : oldBP(2) = BP(2) : oldBP(3) = BP(3) : oldvalueY = valueY
             End If
         End If
     End Sub

@@ -70,6 +70,23 @@ Public Class Protocol1Tests
     End Sub
 
     <Fact>
+    Public Sub ASearchTrialThatDoesNotRepolarizeScoresWorseThanAScoredOne()
+        Dim form = Started()
+        For n = 1 To 3
+            form.cbPrepareVmrA.PerformClick()
+        Next
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim SQS = GetType(Protocol1).GetField("SQS", flags)
+        Dim scored = CDbl(SQS.GetValue(form))
+        Dim NP = CType(GetType(Protocol1).GetField("NP", flags).GetValue(form), Double())
+        NP(1) = 1 : NP(2) = 1 : NP(3) = 20
+        GetType(Protocol1).GetMethod("givenEquation", flags).Invoke(form, Nothing)
+        Assert.True(CDbl(form.txtVmF.Text) > -20)
+        Assert.True(CDbl(SQS.GetValue(form)) > scored)
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub ClearWipesTheVmPlot()
         Dim form = Started()
         form.cbPrepareVmrA.PerformClick()

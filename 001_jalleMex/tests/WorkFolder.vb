@@ -14,6 +14,16 @@ Module WorkFolder
         Directory.SetCurrentDirectory(dir)
         Return dir
     End Function
+
+    ''' <summary>
+    ''' Runs a call on a thread of its own and tells whether it returned within 20 s. A failure
+    ''' that the program shows in a message box blocks that thread, not the test.
+    ''' </summary>
+    Function Returns(work As Action) As Boolean
+        Dim worker As New Threading.Thread(Sub() work()) With {.IsBackground = True}
+        worker.Start()
+        Return worker.Join(20000)
+    End Function
 End Module
 
 Module Picture

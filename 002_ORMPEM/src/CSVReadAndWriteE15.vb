@@ -219,11 +219,12 @@ Public Class CSVReadAndWriteE15
                     If Not field.IsLiteral AndAlso Not field.IsInitOnly Then
                         Dim fieldName = field.Name
                         If names Is Nothing OrElse names.Contains(fieldName) Then
-                            ' Strings and Booleans are written as text; a Boolean gives "True" or
-                            ' "False", which Boolean.Parse reads back. A Nothing string becomes an
-                            ' empty cell, which ReadCSV skips.
-                            If field.FieldType Is (GetType(String)) OrElse field.FieldType Is GetType(Boolean) Then
-                                writer.Write("""" & field.GetValue(array(i)) & """,")
+                            ' Strings, Booleans, dates and characters are written as text with
+                            ' their quotes doubled; a Boolean gives "True" or "False", which
+                            ' Boolean.Parse reads back. A Nothing string becomes an empty cell,
+                            ' which ReadCSV skips.
+                            If field.FieldType Is (GetType(String)) OrElse field.FieldType Is GetType(Boolean) OrElse field.FieldType Is GetType(Date) OrElse field.FieldType Is GetType(Char) Then
+                                writer.Write("""" & Replace(CStr(field.GetValue(array(i))), """", """""") & """,")
                             ElseIf field.FieldType.IsValueType Then
                                 ' Every other value type is converted to Double and written in E15
                                 ' form.
@@ -238,8 +239,8 @@ Public Class CSVReadAndWriteE15
                 If Not field.IsLiteral AndAlso Not field.IsInitOnly Then
                     Dim fieldName = field.Name
                     If names Is Nothing OrElse names.Contains(fieldName) Then
-                        If field.FieldType Is (GetType(String)) OrElse field.FieldType Is GetType(Boolean) Then
-                            writer.Write("""" & field.GetValue(data) & """,")
+                        If field.FieldType Is (GetType(String)) OrElse field.FieldType Is GetType(Boolean) OrElse field.FieldType Is GetType(Date) OrElse field.FieldType Is GetType(Char) Then
+                            writer.Write("""" & Replace(CStr(field.GetValue(data)), """", """""") & """,")
                         ElseIf field.FieldType.IsValueType Then
                             writer.Write("""" & CDbl(field.GetValue(data)).ToString(FORMAT) & """,")
                         End If
@@ -398,13 +399,13 @@ Public Class CSVReadAndWriteE15
             Dim value As Double = Double.Parse(valueString)
             field.SetValue(obj, value)
         ElseIf field.FieldType Is GetType(Integer) Then
-            Dim value As Integer = Integer.Parse(valueString)
+            Dim value As Integer = Integer.Parse(valueString, Globalization.NumberStyles.Float)
             field.SetValue(obj, value)
         ElseIf field.FieldType Is GetType(Decimal) Then
-            Dim value As Decimal = Decimal.Parse(valueString)
+            Dim value As Decimal = Decimal.Parse(valueString, Globalization.NumberStyles.Float)
             field.SetValue(obj, value)
         ElseIf field.FieldType Is GetType(Long) Then
-            Dim value As Long = Long.Parse(valueString)
+            Dim value As Long = Long.Parse(valueString, Globalization.NumberStyles.Float)
             field.SetValue(obj, value)
         ElseIf field.FieldType Is GetType(Boolean) Then
             Dim value As Boolean = Boolean.Parse(valueString)

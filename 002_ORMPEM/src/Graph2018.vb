@@ -37,12 +37,16 @@ Public Class Graph2018
         ' The bitmap matches the client size, so a zero-sized box makes the Bitmap constructor
         ' throw.
         ' The bitmap g draws on is kept here: a second graph on the same box replaces the box's Image,
-        ' and a bitmap held only by g would then be collected while still drawn on.
+        ' and a bitmap held only by g would then be collected while still drawn on. A second call
+        ' releases the first call's bitmap and Graphics and keeps a single Tick handler.
+        Dim oldCanvas As Bitmap = canvas
         canvas = New Bitmap(PBorigin.ClientRectangle.Width, PBorigin.ClientRectangle.Height)
         PBorigin.Image = canvas
+        If oldCanvas IsNot Nothing Then g.Dispose() : oldCanvas.Dispose()
 
         ' 1000 / 30 is 33.33, so the Integer interval becomes 33 ms.
         flushTimer.Interval = 1000 / frameRate
+        RemoveHandler flushTimer.Tick, AddressOf flushBuffer
         AddHandler flushTimer.Tick, AddressOf flushBuffer
 
         g = Graphics.FromImage(PBorigin.Image)
@@ -120,6 +124,7 @@ Public Class Graph2018
         xl = GOriginX
         yt = GOriginY + UnitY * (maxY - minY)
         g.DrawString(gTitle, gFont, gBrush, xl, yt - CInt(FontSize * 0.5))
+        axisPen.Dispose() : axisPen2.Dispose() : gFont.Dispose() : gBrush.Dispose()
         flushTimer.Enabled = True
 
     End Sub
@@ -145,7 +150,9 @@ Public Class Graph2018
 
     Public Sub PlotLine(ByVal valueXL As Double, ByVal valueYL As Double, ByVal valueXR As Double, ByVal valueYR As Double, ByVal color As Color, ByVal width As Integer)
 
-        PlotLine(valueXL, valueYL, valueXR, valueYR, New Pen(color, width))
+        Using myPen As New Pen(color, width)
+            PlotLine(valueXL, valueYL, valueXR, valueYR, myPen)
+        End Using
 
     End Sub
 
@@ -158,9 +165,13 @@ Public Class Graph2018
 
             Dim Y As Integer = GOriginY + UnitY * (valueY - minY) - color.Width / 2
             If width <= 0 Then
-                g.FillEllipse(New SolidBrush(color.Color), CSng(X), CSng(Y), color.Width, color.Width)
+                Using myBrush As New SolidBrush(color.Color)
+                    g.FillEllipse(myBrush, CSng(X), CSng(Y), color.Width, color.Width)
+                End Using
             Else
-                g.DrawEllipse(New Pen(color.Color, width), CSng(X), CSng(Y), color.Width, color.Width)
+                Using myPen As New Pen(color.Color, width)
+                    g.DrawEllipse(myPen, CSng(X), CSng(Y), color.Width, color.Width)
+                End Using
             End If
             flushTimer.Enabled = True
         Catch ex As Exception
@@ -171,7 +182,9 @@ Public Class Graph2018
 
     Public Sub PlotPoint(ByVal valueX As Double, ByVal valueY As Double, ByVal color As Color, ByVal pointWidth As Integer, Optional ByVal width As Integer = -1)
 
-        PlotPoint(valueX, valueY, New Pen(color, pointWidth), width)
+        Using myPen As New Pen(color, pointWidth)
+            PlotPoint(valueX, valueY, myPen, width)
+        End Using
 
     End Sub
 
@@ -195,7 +208,9 @@ Public Class Graph2018
     End Sub
     Public Sub PlotFillPoint(ByVal valueX As Double, ByVal valueY As Double, ByVal color As Color, ByVal width As Integer)
 
-        PlotFillPoint(valueX, valueY, New SolidBrush(color), width)
+        Using myBrush As New SolidBrush(color)
+            PlotFillPoint(valueX, valueY, myBrush, width)
+        End Using
 
     End Sub
     Public Sub PlotRectangle(ByVal color As Pen, ByVal valueX As Double, ByVal valueY As Double, ByVal width As Double, ByVal height As Double)
@@ -218,7 +233,9 @@ Public Class Graph2018
     End Sub
     Public Sub PlotRectangle(ByVal color As Color, ByVal penWidth As Integer, ByVal valueX As Double, ByVal valueY As Double, ByVal width As Double, ByVal height As Double)
 
-        PlotRectangle(New Pen(color, penWidth), valueX, valueY, width, height)
+        Using myPen As New Pen(color, penWidth)
+            PlotRectangle(myPen, valueX, valueY, width, height)
+        End Using
 
     End Sub
     Public Sub Clear()
@@ -244,18 +261,19 @@ Public Class Graph2018
 
     Public Sub LogPlotPoint(ByVal valueX As Double, ByVal valueY As Double, ByVal minimumValue As Double, ByVal color As Color, ByVal width As Integer)
 
-        LogPlotPoint(valueX, valueY, minimumValue, New Pen(color, width))
+        Using myPen As New Pen(color, width)
+            LogPlotPoint(valueX, valueY, minimumValue, myPen)
+        End Using
 
     End Sub
 
     Public Sub PlotVerticalLine(ByVal valueX As Double, ByVal minY1 As Double, ByVal maxY1 As Double, ByVal color As Pen)
 
         Dim x1 As Integer = GOriginX + UnitX * (valueX - minX)
-        Dim y1 As Integer = GOriginY + UnitY * (maxY - minY)
+        Dim y1 As Integer = GOriginY + UnitY * (maxY1 - minY)
         Dim x2 As Integer = GOriginX + UnitX * (valueX - minX)
-        ' minY - minY is 0, so the line spans the full plot height, with the small circle at the
-        ' top.
-        Dim y2 As Integer = GOriginY + UnitY * (minY - minY)
+        ' The line spans maxY1 down to minY1, with the small circle at the top.
+        Dim y2 As Integer = GOriginY + UnitY * (minY1 - minY)
 
         g.DrawLine(color, x1, y1, x2, y2)
         g.DrawEllipse(color, x1, y1, 3, 3)
@@ -266,7 +284,9 @@ Public Class Graph2018
 
     Public Sub PlotVerticalLine(ByVal valueX As Double, ByVal minY1 As Double, ByVal maxY1 As Double, ByVal color As Color, ByVal width As Integer)
 
-        PlotVerticalLine(valueX, minY1, maxY1, New Pen(color, width))
+        Using myPen As New Pen(color, width)
+            PlotVerticalLine(valueX, minY1, maxY1, myPen)
+        End Using
 
     End Sub
 
@@ -311,7 +331,8 @@ Public Class Graph2018
 
     Public Sub PlotArea(ByVal valueX As Double, ByVal currentsArray() As Double, ByVal pensArray() As Pen, ByVal total As Boolean)
 
-        PlotArea(valueX, currentsArray, pensArray, True, CDbl(total))
+        ' Percent of the summed magnitudes: the flag is not a total, True would count as -1.
+        PlotArea(valueX, currentsArray, pensArray, True, 0)
 
     End Sub
 

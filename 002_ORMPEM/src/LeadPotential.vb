@@ -83,13 +83,12 @@ Public Class LeadPotential
         Dim l As String
         l = [Assembly].GetExecutingAssembly().Location
         Me.txtBox.Text = l
+        ' Text that is not a number makes CLng throw before Start is hidden. Because the outer
+        ' loop tests at its end, a value of 0 or less still runs one sweep.
+        maxRepeat = CLng(txtRepeat.Text)
         ' Start stays hidden for the whole run, because DoEvents below lets clicks through and a
         ' second click would start a nested run.
         Me.ButtonStart.Visible = False
-
-        ' Text that is not a number makes CLng throw. Because the outer loop tests at its end, a
-        ' value of 0 or less still runs one sweep.
-        maxRepeat = CLng(txtRepeat.Text)
         RepeatN = 0
         Do
             ' The graphs are built only on the first click and reused after that. Markers drawn

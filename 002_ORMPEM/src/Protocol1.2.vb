@@ -270,17 +270,21 @@ Partial Public Class Protocol1
         reader.TextFieldType = Microsoft.VisualBasic.FileIO.FieldType.Delimited
         reader.SetDelimiters(",")
         count = 0
-        ' The sample limit is checked only after each row has been stored.
-        While Not reader.EndOfData
-            str = reader.ReadFields()
-            ' Only the second column is used. Every row read must parse as a number, or
-            ' Double.Parse throws.
-            Vmdataexp(count) = Double.Parse(str(1))
-            count += 1
-            ' The file is read as samples dt/2 (0.05 ms) apart. Reading stops past 9990 ms, which
-            ' is MaxX1 minus 10, so about 199800 rows are kept.
-            If count * (dt / 2) > MaxX1 - 10 Then Exit While
-        End While
+        Try
+            ' The sample limit is checked only after each row has been stored.
+            While Not reader.EndOfData
+                str = reader.ReadFields()
+                ' Only the second column is used. Every row read must parse as a number, or
+                ' Double.Parse throws.
+                Vmdataexp(count) = Double.Parse(str(1))
+                count += 1
+                ' The file is read as samples dt/2 (0.05 ms) apart. Reading stops past 9990 ms,
+                ' which is MaxX1 minus 10, so about 199800 rows are kept.
+                If count * (dt / 2) > MaxX1 - 10 Then Exit While
+            End While
+        Finally
+            reader.Close()
+        End Try
 
         Ndpoints = count / 1
 
@@ -450,7 +454,9 @@ Partial Public Class Protocol1
         APmetrics()
 
         tgPoints = 0 : I = 0
-        Do
+        ' The test comes first, so a selection with fewer than three falling crossings, where
+        ' Lcycle_exp is 0 or below, copies nothing.
+        Do Until I >= Lcycle_exp
             My.Application.DoEvents()
 
             ' One beat, from the second to the third falling crossing, is copied four times back
@@ -462,7 +468,7 @@ Partial Public Class Protocol1
             targetVm(I + Lcycle_exp + Lcycle_exp + Lcycle_exp) = tmpVmRecord(I + AdrF(2))
             tgPoints += 4
             I += 1
-        Loop Until I >= Lcycle_exp
+        Loop
         ' tgPoints is 4 * Lcycle_exp, and DisplaytmpTargetVm plots indices below targetPoints.
         targetPoints = tgPoints - 1
 

@@ -197,7 +197,7 @@ Partial Public Class Protocol1
     End Sub
 
     Private Sub GetNewIxsf()
-        extraVshiftsf = rextraVshift.Text
+        extraVshiftsf = rextraVshift.Text : iPS.extraVshiftsf = extraVshiftsf
         iPS.IKrsf = rKr.Text
         iPS.IKursf = rKur.Text
         iPS.ICaLsf = rCaL.Text

@@ -281,6 +281,7 @@ Partial Public Class Protocol1
             EPS = 1.0E+37
             For I = 1 To NumPara
                 NP(I) = BP(I)
+                If CrtStp(I) < EPS Then EPS = CrtStp(I)
             Next
             Do While True
                 EXPLORE()
@@ -331,13 +332,14 @@ goto2:
                         Exit Do
                     End If
                     chkRand2.Checked = False
+                    ' As below, a randomization needs a free slot to save the value reached.
                     If CountR2 < countR2max Then
                         '  save the value reached
                         oldMIN(CountR2) = MIN
                         txtR2.Text = Format(CountR2 + 1, "##0")
                         CountR2 += 1
+                        Randomize2()
                     End If
-                    Randomize2()
                 Else         ' fails -  reduce the increment
                     valueY = Log10(MIN)
                     ' The depth-B crossing is checked only after a failed exploration; the second
@@ -407,7 +409,9 @@ goto2:
                 ' A trial is kept when it is no more than Precision above MIN, so slightly worse
                 ' points can be accepted: with MIN 0.5 and Precision 0.001, 0.5008 passes.
                 If (MSEp - MIN) < Precision Then
-                    ' Must run before MIN is overwritten, as it reads the previous MIN.
+                    ' Must run before MIN is overwritten, as it reads the previous MIN, and
+                    ' after MSE holds the plus-step error, which it reads too.
+                    MSE = MSEp
                     CalculateSensitivity()
                     MIN = MSEp
                     NP(M) = HOME + Stp(M)

@@ -143,10 +143,10 @@ Partial Public Class Protocol1
         ' GetFiles throw, and nothing is listed.
         Dim csvFiles As IO.FileInfo() = myFolder.GetFiles("*.csv", IO.SearchOption.AllDirectories)
         Dim ci As ComboBoxControl
+        ' The list is built anew, so a second click lists each file once.
+        cbCsvFileList.Items.Clear()
         For Each File As IO.FileInfo In csvFiles
             ci = New ComboBoxControl(File.FullName, File.Name)
-            ' Items are appended without clearing the list, so a second click lists each file
-            ' again.
             cbCsvFileList.Items.Add(ci)
         Next
         ' The plot button is shown even when no .csv file was found.

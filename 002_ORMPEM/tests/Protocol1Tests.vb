@@ -18,7 +18,7 @@ Public Class Protocol1Tests
     ''' list comes from the folder of the running program, here the test host's, so the recording
     ''' goes into a folder of its own there for the time of the listing.
     ''' </summary>
-    Private Shared Function Selected() As Protocol1
+    Private Shared Function Selected(Optional endms As String = "6000") As Protocol1
         WorkFolder.Enter()
         Dim dir = Path.Combine(Windows.Forms.Application.StartupPath, Path.GetRandomFileName())
         Directory.CreateDirectory(dir)
@@ -36,6 +36,7 @@ Public Class Protocol1Tests
         End Try
         Assert.True(form.cbSelect.Visible)
         form.txtStartms.Text = "1000"
+        form.txtEndms.Text = endms
         form.txtBaseVshift.Text = "0"
         form.txtorgExtraVshift.Text = "0"
         form.cbSelect.PerformClick()
@@ -55,6 +56,14 @@ Public Class Protocol1Tests
         Assert.Equal("200.1 ms", form.txtAPD.Text)
         Assert.Equal("500 ms", form.txtCycleL.Text)
         Assert.Equal("-19.5", form.txtVmOnset.Text)
+        Assert.True(form.cbManualFit.Visible)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ASelectionWithTwoFallingCrossingsEndsWithoutACycle()
+        Dim form = Selected("1800")
+        Assert.Equal("1698", form.txtF2.Text)
         Assert.True(form.cbManualFit.Visible)
         form.Close()
     End Sub
