@@ -252,7 +252,7 @@ Public Class Graph2018
         PlotArea(valueX, currentsArray, pensArray, False, 0)
     End Sub
     Sub PlotArea(valueX As Double, currentsArray() As Double, pensArray() As Pen, total As Boolean)
-        ' Percent of the summed magnitudes: the flag is not a total, True would count as -1.
+        ' The flag is not a total: a total of 0 gives each value's share of the summed magnitudes.
         PlotArea(valueX, currentsArray, pensArray, True, 0)
     End Sub
     Sub PlotArea(valueX As Double, currentsArray() As Double, pensArray() As Pen, percent As Boolean, total As Double)

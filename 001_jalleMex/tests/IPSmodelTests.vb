@@ -1,13 +1,8 @@
-Imports jalleMex
-
 Public Class IPSmodelTests
     <Fact>
     Public Sub AStepAtTheRestingHalfSarcomereLengthGivesASmallPassiveForce()
         WorkFolder.Enter()
-        Dim M As New IPSmodel1022
-        CSVReadAndWriteE15.ReadCSV("csvIxpara.csv", M)
-        CSVReadAndWriteE15.ReadCSV("csvIxmag.csv", M)
-        CSVReadAndWriteE15.ReadCSV("csvIxsf.csv", M)
+        Dim M = Loaded()
         M.ModelCell(0)
         ' Le * (1 - 0.97) + Ke * (1 - 0.97) ^ 5 = 0.3 + 0.00255.
         Assert.Equal(0.30255, M.Fp, 5)

@@ -16,6 +16,18 @@ Module WorkFolder
     End Function
 
     ''' <summary>
+    ''' A model read from the program's csvIxpara, csvIxmag and csvIxsf files whose names end in
+    ''' suffix.
+    ''' </summary>
+    Function Loaded(Optional suffix As String = "") As IPSmodel1022
+        Dim M As New IPSmodel1022
+        For Each kind In {"para", "mag", "sf"}
+            CSVReadAndWriteE15.ReadCSV("csvIx" & kind & suffix & ".csv", M)
+        Next
+        Return M
+    End Function
+
+    ''' <summary>
     ''' Runs a call on a thread of its own and tells whether it returned within 20 s. A failure
     ''' that the program shows in a message box blocks that thread, not the test.
     ''' </summary>

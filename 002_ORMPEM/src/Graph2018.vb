@@ -331,7 +331,7 @@ Public Class Graph2018
 
     Public Sub PlotArea(ByVal valueX As Double, ByVal currentsArray() As Double, ByVal pensArray() As Pen, ByVal total As Boolean)
 
-        ' Percent of the summed magnitudes: the flag is not a total, True would count as -1.
+        ' The flag is not a total: a total of 0 gives each value's share of the summed magnitudes.
         PlotArea(valueX, currentsArray, pensArray, True, 0)
 
     End Sub

@@ -20,10 +20,7 @@ Public Class LeadPotentialTests
     <Fact>
     Public Sub EverySegmentCarriesItsPartOfTheCurrentAndTheTransportersTheirSlope()
         WorkFolder.Enter()
-        Dim M As New IPSmodel1022
-        CSVReadAndWriteE15.ReadCSV("csvIxparaA.csv", M)
-        CSVReadAndWriteE15.ReadCSV("csvIxmagA.csv", M)
-        CSVReadAndWriteE15.ReadCSV("csvIxsfA.csv", M)
+        Dim M = Loaded("A")
         For n = 0 To 6000
             M.ModelCell(n * 0.1)
             M.EulerIntegrationStd(0.1)
