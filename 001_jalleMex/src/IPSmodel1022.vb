@@ -2334,14 +2334,14 @@ Public Class IPSmodel1022
         kOC_INa = 1 / (30 * Math.Exp((dum) / 12) + 0.53 * Math.Exp((dum) / 50))
         fC_INa = 1 / (1 + Math.Exp(-(dum + 48) / 7))
         dum = Vm
-        kOI2_TM = 1 / (CDbl(0.0433) * Math.Exp(-(dum) / 27) + 0.34 * Math.Exp(-(dum) / 2000))
+        kOI2_TM = 1 / (0.0433 * Math.Exp(-(dum) / 27) + 0.34 * Math.Exp(-(dum) / 2000))
         ' adding in new steps to connect with M and L channels
         kI2O_TM = 0.0001312
         ' kC2I2_TM and kI2C_TM always sum to 0.5, and their ratio equals kI2O * kOC / (kOI2 *
         ' kC2O). That keeps detailed balance around the loop C -> O -> I2 -> C. fC_INa multiplies
         ' both rates leaving C, so it cancels around the loop. If kI2O_TM or any of the other
         ' three rates changes, this pair must be rederived the same way to keep the balance.
-        kC2I2_TM = CDbl(0.5) / (1.0 + kI2O_TM * kOC_INa / kOI2_TM / kC2O_INa)
+        kC2I2_TM = 0.5 / (1.0 + kI2O_TM * kOC_INa / kOI2_TM / kC2O_INa)
         kI2C_TM = 0.5 - kC2I2_TM
         'need new kIs b and f
         kIsb_TM = 1 / (300000 * Math.Exp((dum) / 10) + 50000 * Math.Exp((dum) / 16))

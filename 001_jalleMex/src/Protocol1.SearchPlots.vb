@@ -21,7 +21,7 @@ Partial Public Class Protocol1
     ''' then records the current error and parameters as the "old" values.
     ''' </summary>
     Public Sub PrintScf()
-        txtStp.Text = CStr(Format(Stp(1), "#0.#####"))
+        txtStp.Text = Format(Stp(1), "#0.#####")
 
         ' This pattern drops a zero integer part and rounds to four decimals, so 0.5 shows as ".5"
         ' and 1.23456 as "1.2346".

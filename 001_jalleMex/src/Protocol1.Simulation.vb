@@ -260,7 +260,7 @@ Partial Public Class Protocol1
     Dim simINCX(100000) As Double
 
     Dim baseVerror As Double = -5
-    Dim orgExtraVeffor As Double = -5.5
+    Dim orgExtraVerror As Double = -5.5
 
     Dim extraVerrorsf As Double = 1
 
@@ -343,9 +343,8 @@ Partial Public Class Protocol1
     Dim previousNP As Integer = 1
     Dim rdNP(6) As Long
 
-    Private Sub cbManualFit_Click(sender As Object, e As EventArgs) Handles cbPrepareVmrA.Click
-        Dim fileName As String = Assembly.GetExecutingAssembly().Location
-        TextBox1.Text = fileName
+    Private Sub cbPrepareVmrA_Click(sender As Object, e As EventArgs) Handles cbPrepareVmrA.Click
+        TextBox1.Text = Assembly.GetExecutingAssembly().Location
         cbPrepareVmrA.Visible = False
 
         maxRepeat = CLng(txtMaxRepeat.Text)
@@ -399,7 +398,7 @@ Partial Public Class Protocol1
 
     End Sub
     Dim ReconstNumPoints As Long
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles cbPrepareVmrB.Click
+    Private Sub cbPrepareVmrB_Click(sender As Object, e As EventArgs) Handles cbPrepareVmrB.Click
         cbPrepareVmrB.Visible = False
         My.Application.DoEvents()
 
@@ -639,7 +638,7 @@ Partial Public Class Protocol1
     Private Sub printIxmag()
         ' Values are shown with at most six decimals, and GetNewIxmag reads them back from the
         ' text. So a round trip rounds each magnitude to six places.
-        txtExtraVshift.Text = orgExtraVeffor
+        txtExtraVshift.Text = orgExtraVerror
         txtIKrmag.Text = Format(iPS.IKrmag, "#0.######")
         txtIKurmag.Text = Format(iPS.IKurmag, "#0.######")
         txtICaLmag.Text = Format(iPS.ICaLmag, "#0.######")
@@ -660,7 +659,7 @@ Partial Public Class Protocol1
     Private Sub GetNewIxmag()
         ' CDbl throws on text that is not a number. An empty or invalid box stops the read
         ' partway, with the earlier fields already changed.
-        orgExtraVeffor = CDbl(txtExtraVshift.Text)
+        orgExtraVerror = CDbl(txtExtraVshift.Text)
         iPS.IKrmag = CDbl(txtIKrmag.Text)
         iPS.IKurmag = CDbl(txtIKurmag.Text)
         iPS.ICaLmag = CDbl(txtICaLmag.Text)

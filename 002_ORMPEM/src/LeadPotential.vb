@@ -80,9 +80,7 @@ Public Class LeadPotential
     Dim threshold As Double
     Dim Fall2 As Double
     Private Sub ButtonStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonStart.Click
-        Dim l As String
-        l = [Assembly].GetExecutingAssembly().Location
-        Me.txtBox.Text = l
+        Me.txtBox.Text = [Assembly].GetExecutingAssembly().Location
         ' Text that is not a number makes CLng throw before Start is hidden. Because the outer
         ' loop tests at its end, a value of 0 or less still runs one sweep.
         maxRepeat = CLng(txtRepeat.Text)

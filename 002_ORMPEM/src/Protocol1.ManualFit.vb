@@ -56,8 +56,7 @@ Partial Public Class Protocol1
 
 
     Private Sub cbManualFit_Click(sender As Object, e As EventArgs) Handles cbManualFit.Click
-        Dim exePath As String = System.Reflection.Assembly.GetExecutingAssembly().Location
-        TextBox1.Text = exePath
+        TextBox1.Text = System.Reflection.Assembly.GetExecutingAssembly().Location
         ' The button is hidden while the fit runs, because DoEvents inside lets further clicks
         ' through and would start a second run.
         cbManualFit.Visible = False

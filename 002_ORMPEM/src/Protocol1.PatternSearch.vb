@@ -569,11 +569,11 @@ goto2:
 
     Private Sub Plot_MSEvsBPx()
         ' If MIN is not positive, valueY keeps its previous value.
-        if MIN>0 then
-        valueY = Log10(MIN)
+        If MIN > 0 Then
+            valueY = Log10(MIN)
             iPS.LogSQS = valueY
-        end if
-        
+        End If
+
         IndexY = valueY
         ' Only errors below 10 (log10 below 1) are written and plotted.
         If valueY < 1 Then

@@ -286,7 +286,7 @@ Partial Public Class Protocol1
             reader.Close()
         End Try
 
-        Ndpoints = count / 1
+        Ndpoints = count
 
         I = 0 : L = 0
         Do
