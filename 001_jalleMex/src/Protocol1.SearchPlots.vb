@@ -14,8 +14,6 @@ Partial Public Class Protocol1
         End Try
     End Sub
 
-    'Required by the Windows Form Designer
-
     ''' <summary>
     ''' Shows the step size, each scaling factor, and each magnitude multiplied by its factor. It
     ''' then records the current error and parameters as the "old" values.

@@ -1,9 +1,6 @@
 Partial Public Class Protocol1
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer
-
-
     Private Sub Plot_MSEvsBPxRandom2()
         ' Log10 of 0 is -Infinity and of a negative number is NaN. Neither can be plotted, so such
         ' a step is skipped whole, including the iPS update.
